@@ -95,7 +95,7 @@ Public Class XMLSettings
         ReDim SectionList(dNodeList.Count - 1)
         For Each dNode In dNodeList
 
-          SectionList(i) = dNode.Attributes.Item("Name").Value
+          SectionList(i) = dNode.Attributes("Name").Value
           i += 1
         Next
       End If
@@ -130,8 +130,8 @@ Public Class XMLSettings
           ' (2,1) array. A missing section returns Nothing.
           ReDim SettingList(eNodeList.Count - 1, 1)
           For Each dNode In eNodeList
-            SettingList(iIndex, 0) = dNode.Attributes.Item("Name").Value
-            SettingList(iIndex, 1) = dNode.Attributes.Item("Value").Value
+            SettingList(iIndex, 0) = dNode.Attributes("Name").Value
+            SettingList(iIndex, 1) = dNode.Attributes("Value").Value
             iIndex += 1
           Next
         End If
@@ -307,7 +307,7 @@ Public Class XMLSettings
     Dim eKey As XmlNode = eSection.SelectSingleNode("descendant::Key[@Name='" & KeyName & "']")
     If eKey Is Nothing Then Return NOTFOUND
 
-    Return eKey.Attributes.Item("Value").Value
+    Return eKey.Attributes("Value").Value
 
   End Function
 
@@ -388,7 +388,7 @@ Public Class XMLSettings
       End Try
     Else
       ' For an existing key only Value is replaced, and the key keeps its position.
-      eNode.Attributes.Item("Value").Value = Setting
+      eNode.Attributes("Value").Value = Setting
     End If
 
     mIsDirty = True
