@@ -232,7 +232,6 @@ Partial Class frmEmp
         '
         Me.grdEMP.AllowNavigation = False
         Me.grdEMP.DataMember = "DEPT.DEPT_EMP"
-        Me.grdEMP.DataSource = Me.objdsBob
         Me.grdEMP.HeaderForeColor = System.Drawing.SystemColors.ControlText
         Me.grdEMP.Location = New System.Drawing.Point(10, 336)
         Me.grdEMP.Name = "grdEMP"

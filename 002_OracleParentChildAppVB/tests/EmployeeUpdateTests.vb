@@ -6,8 +6,10 @@ Public Class EmployeeUpdateTests
     Implements IDisposable
 
     Private ReadOnly form As New frmEmp()
+    Private ReadOnly failures As New List(Of Exception)
 
     Public Sub New()
+        AddHandler Application.ThreadException, Sub(sender, e) failures.Add(e.Exception)
         Environment.SetEnvironmentVariable("SCOTT_DB", Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".db"))
         form.Show()
         form.LoadDataSet()
@@ -30,6 +32,7 @@ Public Class EmployeeUpdateTests
 
     <Fact>
     Public Sub LoadShowsDepartmentsWithOnlyTheirOwnEmployees()
+        Assert.Empty(failures)
         Assert.Equal(4, form.objdsBob.Tables("DEPT").Rows.Count)
         Assert.Equal(7, form.objdsBob.Tables("EMP").Rows.Count)
 

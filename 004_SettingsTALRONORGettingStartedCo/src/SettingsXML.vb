@@ -453,7 +453,7 @@ Public Class IsoSettings
     Dim sLoc As String
     ' The directory from _GetAssemblyName is not used. The name is resolved inside the user's
     ' per-assembly isolated store.
-    Dim sName As String = "\\" & Me._GetAssemblyName(sLoc) & ".exe.xml"
+    Dim sName As String = Me._GetAssemblyName(sLoc) & ".exe.xml"
     Return sName
 
   End Function
