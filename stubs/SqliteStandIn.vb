@@ -16,13 +16,13 @@ Namespace Global.SqliteStandIn
         Public Overrides Property ConnectionString As String
 
         Public Overrides Sub Open()
-            Dim file As String = Environment.GetEnvironmentVariable("SCOTT_DB")
-            Dim create As Boolean = Not IO.File.Exists(file)
-            Sqlite.ConnectionString = "Data Source=" & file
+            Dim fileName As String = Environment.GetEnvironmentVariable("SCOTT_DB")
+            Dim create As Boolean = Not File.Exists(fileName)
+            Sqlite.ConnectionString = "Data Source=" & fileName
             Sqlite.Open()
             If create Then
                 Dim script As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "scott.sql")
-                Using command As New SqliteCommand(IO.File.ReadAllText(script), Sqlite)
+                Using command As New SqliteCommand(File.ReadAllText(script), Sqlite)
                     command.ExecuteNonQuery()
                 End Using
             End If
@@ -73,7 +73,7 @@ Namespace Global.SqliteStandIn
         Inherits DbCommand
 
         Private ReadOnly Sqlite As New SqliteCommand()
-        Private StandInConnection As StandInConnection
+        Private connection As StandInConnection
 
         Public Overrides Property CommandText As String
             Get
@@ -86,11 +86,11 @@ Namespace Global.SqliteStandIn
 
         Protected Overrides Property DbConnection As DbConnection
             Get
-                Return StandInConnection
+                Return connection
             End Get
             Set(value As DbConnection)
-                StandInConnection = CType(value, StandInConnection)
-                Sqlite.Connection = StandInConnection.Sqlite
+                connection = CType(value, StandInConnection)
+                Sqlite.Connection = connection.Sqlite
             End Set
         End Property
 
