@@ -2,6 +2,7 @@
 ' their OleDb and OracleClient faces share, handed on to SQLite through Mono.Data.Sqlite. Every
 ' connection opens the SQLite file named by the environment variable SCOTT_DB, and creates it from
 ' scott.sql beside the program when it is missing; the host in the connection string is never called.
+' As on the server, foreign keys are enforced.
 Imports System.Data.Common
 Imports System.IO
 Imports Mono.Data.Sqlite
@@ -20,6 +21,9 @@ Namespace Global.SqliteStandIn
             Dim create As Boolean = Not File.Exists(fileName)
             Sqlite.ConnectionString = "Data Source=" & fileName
             Sqlite.Open()
+            Using command As New SqliteCommand("PRAGMA foreign_keys = ON", Sqlite)
+                command.ExecuteNonQuery()
+            End Using
             If create Then
                 Dim script As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "scott.sql")
                 Using command As New SqliteCommand(File.ReadAllText(script), Sqlite)

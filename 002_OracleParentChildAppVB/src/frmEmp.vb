@@ -106,10 +106,14 @@ Public Class frmEmp
         Try
             If Not ChangedRows Is Nothing Then
                 Me.OleDbConnection1.Open()
-                ' Departments are sent before employees, so a new department reaches the database
-                ' before the employee rows added under it.
-                Me.OleDbDataAdapter1.Update(ChangedRows)
+                ' Deleted employees go first and deleted departments last; new and changed
+                ' departments go before the other employees. So a new department reaches the
+                ' database before the employee rows added under it, and a department is deleted
+                ' only once its employees are deleted or moved.
+                Me.OleDbDataAdapter2.Update(ChangedRows.Tables("EMP").Select(Nothing, Nothing, DataViewRowState.Deleted))
+                Me.OleDbDataAdapter1.Update(ChangedRows.Tables("DEPT").Select(Nothing, Nothing, DataViewRowState.Added Or DataViewRowState.ModifiedCurrent))
                 Me.OleDbDataAdapter2.Update(ChangedRows)
+                Me.OleDbDataAdapter1.Update(ChangedRows)
             End If
         Catch ex As Exception
             Throw ex

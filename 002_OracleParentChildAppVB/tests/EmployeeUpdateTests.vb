@@ -62,6 +62,18 @@ Public Class EmployeeUpdateTests
     End Sub
 
     <Fact>
+    Public Sub UpdateDeletesADepartmentAfterItsEmployeesAreMovedOrDeleted()
+        Employee(7499D)("DEPTNO") = 20D
+        form.objdsBob.Tables("DEPT").Rows.Find(30D).Delete()
+
+        form.UpdateDataSet()
+
+        Assert.Equal(0L, Database("SELECT COUNT(*) FROM DEPT WHERE DEPTNO = 30"))
+        Assert.Equal(20L, Database("SELECT DEPTNO FROM EMP WHERE EMPNO = 7499"))
+        Assert.Equal(5L, Database("SELECT COUNT(*) FROM EMP"))
+    End Sub
+
+    <Fact>
     Public Sub CancelAllDropsPendingChanges()
         Employee(7369D)("SAL") = 900D
         Employee(7521D).Delete()
