@@ -253,9 +253,10 @@ Public Class XMLSettings
 
   Protected Overridable Sub _LoadXMLFile()
 
+    Dim xmlTextReader As XmlTextReader
     Try
 
-      Dim xmlTextReader As XmlTextReader = New XmlTextReader(XMLFileName)
+      xmlTextReader = New XmlTextReader(XMLFileName)
       ' Stops the reader from fetching external resources that the file references.
       xmlTextReader.XmlResolver = Nothing
       ' The document is created before Load. If Load fails, it is left with no DocumentElement,
@@ -270,6 +271,8 @@ Public Class XMLSettings
     Catch ex As Exception
       Debug.WriteLine("_LoadXMLFile Error: " & ex.ToString)
 
+    Finally
+      If Not xmlTextReader Is Nothing Then xmlTextReader.Close()
     End Try
 
   End Sub
@@ -290,6 +293,7 @@ Public Class XMLSettings
       mIsDirty = False
     Catch ex As Exception
       Debug.WriteLine("_SaveXMLFile - Error Saving File: " & ex.ToString)
+      Throw
     End Try
   End Sub
 
@@ -435,14 +439,17 @@ Public Class IsoSettings
       mXmlDocument = New XmlDocument
       mXmlDocument.XmlResolver = Nothing
       mXmlDocument.Load(m_settingsStream)
-      ' The stream is closed and cleared after each load, so the next save opens a fresh stream
-      ' with FileMode.Create.
+      ' The stream is closed and cleared after each load, here or in Finally when the load fails,
+      ' so the next save opens a fresh stream with FileMode.Create.
       m_settingsStream.Close()
       m_settingsStream = Nothing
 
     Catch ex As Exception
       Debug.WriteLine("_OpenXMLFile Error: " & ex.ToString)
 
+    Finally
+      If Not m_settingsStream Is Nothing Then m_settingsStream.Close()
+      m_settingsStream = Nothing
     End Try
 
 
@@ -474,6 +481,10 @@ Public Class IsoSettings
 
     Catch ex As Exception
       Debug.WriteLine("_SaveXMLFile - Error Saving File: " & ex.ToString)
+      Throw
+    Finally
+      If Not m_settingsStream Is Nothing Then m_settingsStream.Close()
+      m_settingsStream = Nothing
     End Try
 
   End Sub

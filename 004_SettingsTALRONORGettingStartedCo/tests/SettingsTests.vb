@@ -1,4 +1,6 @@
 Imports System.IO
+Imports System.Reflection
+Imports System.Text
 Imports Xunit
 
 Public Class SettingsTests
@@ -30,6 +32,22 @@ Public Class SettingsTests
     <Fact>
     Public Sub IsoSettingsKeepsSettingsInIsolatedStorage()
         SavedValuesAreReadBackByANewInstance(Function() New IsoSettings())
+    End Sub
+
+    <Fact>
+    Public Sub IsoSettingsSaveReplacesAMalformedFile()
+        Dim settings As New IsoSettings()
+        Dim create As MethodInfo = GetType(IsoSettings).GetMethod("_CreateIsoFileStream", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Using stream As Stream = CType(create.Invoke(settings, {settings.XMLFileName}), Stream)
+            Dim truncated As Byte() = Encoding.ASCII.GetBytes("<ApplicationSettings><Section Name=")
+            stream.Write(truncated, 0, truncated.Length)
+        End Using
+
+        Dim repaired As New IsoSettings()
+        repaired.SaveSettingStr(section, "Name", "Scott")
+        repaired.SaveSettingsFile()
+
+        Assert.Equal("Scott", New IsoSettings().GetSettingStr(section, "Name", ""))
     End Sub
 
     <Fact>
