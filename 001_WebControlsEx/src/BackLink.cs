@@ -12,16 +12,29 @@ namespace WebControlsEx
 
 
         /// <summary>
+        /// The referrer of the page's first request is kept, since a postback's referrer is the page
+        /// itself.
+        /// </summary>
+        protected override void OnLoad(EventArgs e)
+        {
+            base.OnLoad(e);
+            if (!Page.IsPostBack && Page.Request.UrlReferrer != null)
+            {
+                ViewState["Referrer"] = Page.Request.UrlReferrer.AbsoluteUri;
+            }
+        }
+
+        /// <summary>
         /// base.OnClick is not called, so Click handlers never run; a missing referrer leaves the
         /// page unchanged.
         /// </summary>
         protected override void OnClick(EventArgs e)
         {
 
-            System.Uri uri = Page.Request.UrlReferrer;
-            if (uri != null)
+            string referrer = (string)ViewState["Referrer"];
+            if (referrer != null)
             {
-                Page.Response.Redirect(uri.AbsoluteUri);
+                Page.Response.Redirect(referrer);
             }
         }
     }

@@ -59,8 +59,8 @@ namespace WebControlsEx.Tests
 
     public class BackLinkTests
     {
+        const string Page = "http://127.0.0.1/Default.aspx";
         readonly PageHost host;
-        readonly string postback;
 
         public BackLinkTests()
         {
@@ -69,18 +69,23 @@ namespace WebControlsEx.Tests
             foreach (var assembly in new[] { "WebControlsEx.dll", "WebControlsEx.Tests.dll" })
                 File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, assembly), Path.Combine(site, "bin", assembly), true);
             host = (PageHost)ApplicationHost.CreateApplicationHost(typeof(PageHost), "/", site);
+        }
 
-            string page = host.Request("GET", null, null)[2];
+        /// <summary>Opens the page from the given referrer and returns the form that a click on Back posts.</summary>
+        string Open(string referer)
+        {
+            string page = host.Request("GET", null, referer)[2];
             Assert.Contains("__doPostBack(&#39;BackLink1&#39;", page);
-            postback = "__EVENTTARGET=BackLink1&__EVENTARGUMENT=";
+            string postback = "__EVENTTARGET=BackLink1&__EVENTARGUMENT=";
             foreach (Match field in Regex.Matches(page, "name=\"(__VIEWSTATE|__EVENTVALIDATION)\" id=\"\\w+\" value=\"([^\"]*)\""))
                 postback += "&" + field.Groups[1].Value + "=" + HttpUtility.UrlEncode(field.Groups[2].Value);
+            return postback;
         }
 
         [Fact]
-        public void ClickWithAReferrerRedirectsToIt()
+        public void ClickRedirectsToThePageThatLedHere()
         {
-            string[] answer = host.Request("POST", postback, "http://127.0.0.1/previous.aspx?id=7");
+            string[] answer = host.Request("POST", Open("http://127.0.0.1/previous.aspx?id=7"), Page);
             Assert.Equal("302", answer[0]);
             Assert.Equal("http://127.0.0.1/previous.aspx?id=7", answer[1]);
         }
@@ -88,7 +93,7 @@ namespace WebControlsEx.Tests
         [Fact]
         public void ClickWithoutAReferrerLeavesThePageAsItIs()
         {
-            string[] answer = host.Request("POST", postback, null);
+            string[] answer = host.Request("POST", Open(null), Page);
             Assert.Equal("200", answer[0]);
             Assert.Null(answer[1]);
             Assert.Contains(">Back</a>", answer[2]);
