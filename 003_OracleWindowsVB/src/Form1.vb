@@ -11,7 +11,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFill.Click
+    Private Sub btnFill_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFill.Click
         ' Fill opens the connection itself; rows go to EMP, the grid's DataMember.
         Me.OracleDataAdapter1.Fill(Me.DsEmp1, "EMP")
     End Sub
