@@ -45,7 +45,7 @@ Public Class frmEmp
     '--  dataset and sends them to the database.
     '-----------------------------------------------------------------------------
     Public Sub UpdateDataSet()
-        Dim DeltaDataSet As New dsBob()
+        Dim DeltaDataSet As dsBob
 
         'End edits on either tables before trying to save
         Me.BindingContext(objdsBob, "DEPT").EndCurrentEdit()
