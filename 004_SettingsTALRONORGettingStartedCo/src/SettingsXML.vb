@@ -239,11 +239,10 @@ Public Class XMLSettings
 
   Protected Function _GetAssemblyName(ByRef AssemblyLocation As String) As String
 
-    Dim siTemp As Assembly = Assembly.GetEntryAssembly
-    Dim sTemp As String = siTemp.Location.ToString
-    AssemblyLocation = Path.GetDirectoryName(sTemp)
+    Dim entryAssembly As Assembly = Assembly.GetEntryAssembly
+    AssemblyLocation = Path.GetDirectoryName(entryAssembly.Location)
 
-    Dim sAssyName As String = siTemp.FullName
+    Dim sAssyName As String = entryAssembly.FullName
     Dim sSplit As String() = sAssyName.Split(","c)
     ' FullName has the form "Name, Version=..., Culture=..., PublicKeyToken=...", so the first
     ' comma field is the simple name.
